@@ -707,7 +707,7 @@ Partial Class FrmMain
         'Check
         '
         Me.Check.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.None
-        Me.Check.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.Check.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Check.HeaderText = "Mark"
         Me.Check.MinimumWidth = 6
         Me.Check.Name = "Check"
@@ -1071,12 +1071,12 @@ Partial Class FrmMain
         Me.btnActivationStatus.Location = New System.Drawing.Point(0, 0)
         Me.btnActivationStatus.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.btnActivationStatus.Name = "btnActivationStatus"
-        Me.btnActivationStatus.Padding = New System.Windows.Forms.Padding(10, 0, 0, 0)
+        Me.btnActivationStatus.Padding = New System.Windows.Forms.Padding(0)
         Me.btnActivationStatus.Size = New System.Drawing.Size(287, 47)
         Me.btnActivationStatus.TabIndex = 60
         Me.btnActivationStatus.TabStop = True
         Me.btnActivationStatus.Text = "Trial - Activate"
-        Me.btnActivationStatus.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnActivationStatus.TextAlign = System.Drawing.ContentAlignment.TopLeft
         '
         'Label11
         '

@@ -963,7 +963,7 @@ Public Class FrmMain
             My.Settings.Save()
 
             Dim pathToExe As String = Path.Combine(Application.StartupPath, "updater.exe")
-            Dim proc As Process = Process.Start(pathToExe, """/silentall""" & """-nofreqcheck""" & """-nogui""")
+            Dim proc As Process = Process.Start(pathToExe, """/silentall"" ""-nofreqcheck"" ""-nogui""")
 
         Catch ex As Exception
             Console.WriteLine(ex.ToString())

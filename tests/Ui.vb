@@ -1,0 +1,149 @@
+Imports System.IO
+Imports System.IO.Compression
+Imports System.Reflection
+Imports Free_Docx_to_PDF_Converter.Free_Docx_to_PDF_Converter
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Drives the real forms: their private fields and handlers through reflection, and the dialogs
+''' they open through a timer that runs while the dialog's own loop pumps messages.
+''' </summary>
+Public Module Ui
+    Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+
+    ''' <summary>A field, or a WithEvents control (a property in VB), of the form.</summary>
+    Public Function Field(ByVal target As Object, ByVal name As String) As Object
+        Dim p As PropertyInfo = target.GetType().GetProperty(name, Flags)
+        If p IsNot Nothing Then Return p.GetValue(target)
+        Return target.GetType().GetField(name, Flags).GetValue(target)
+    End Function
+
+    Public Sub SetField(ByVal target As Object, ByVal name As String, ByVal value As Object)
+        target.GetType().GetField(name, Flags).SetValue(target, value)
+    End Sub
+
+    Public Function Ctl(Of T)(ByVal target As Object, ByVal name As String) As T
+        Return CType(Field(target, name), T)
+    End Function
+
+    Public Function Run(ByVal target As Object, ByVal name As String, ParamArray args As Object()) As Object
+        Return target.GetType().GetMethod(name, Flags).Invoke(target, args)
+    End Function
+
+    ''' <summary>Calls a control's event handler as a click on it does.</summary>
+    Public Sub Click(ByVal form As Object, ByVal handler As String)
+        Run(form, handler, form, EventArgs.Empty)
+    End Sub
+
+    ''' <summary>The main window as the program's start makes it: My.MyApplication.OnCreateMainForm.</summary>
+    Public Function StartMain() As FrmMain
+        Dim appType As Type = GetType(FrmMain).Assembly.GetType("Free_Docx_to_PDF_Converter.My.MyApplication")
+        Dim app As Object = Activator.CreateInstance(appType, True)
+        Run(app, "OnCreateMainForm")
+        Dim main As FrmMain = CType(appType.GetProperty("MainForm", Flags).GetValue(app), FrmMain)
+        main.Show()
+        Pump(300)
+        Return main
+    End Function
+
+    Public Sub Pump(ByVal milliseconds As Integer)
+        Dim until As Date = Date.Now.AddMilliseconds(milliseconds)
+        Do While Date.Now < until
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+    End Sub
+
+    ''' <summary>Pumps messages until the condition holds; fails after the timeout.</summary>
+    Public Sub WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 120)
+        Dim until As Date = Date.Now.AddSeconds(seconds)
+        Do Until condition()
+            If Date.Now > until Then Throw New TimeoutException()
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
+    ''' <summary>
+    ''' When a form of type T (by name) opens, runs the action on it once. Returns the texts that
+    ''' the form showed in its controls.
+    ''' </summary>
+    Public Function OnOpen(ByVal typeName As String, ByVal action As Action(Of Form)) As List(Of String)
+        Dim seen As New List(Of String)
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms
+                                       If f.GetType().Name = typeName AndAlso f.Visible Then
+                                           timer.Stop()
+                                           seen.Add(f.Text)
+                                           seen.AddRange(Texts(f))
+                                           action(f)
+                                           Return
+                                       End If
+                                   Next
+                               End Sub
+        timer.Start()
+        Return seen
+    End Function
+
+    Public Function Texts(ByVal parent As Control) As IEnumerable(Of String)
+        Dim all As New List(Of String)
+        For Each c As Control In parent.Controls
+            all.Add(c.Text)
+            all.AddRange(Texts(c))
+        Next
+        Return all
+    End Function
+
+    Public Function FindControl(Of T As Control)(ByVal parent As Control, ByVal text As String) As T
+        For Each c As Control In parent.Controls
+            If TypeOf c Is T AndAlso c.Text.Replace("&", "") = text Then Return CType(c, T)
+            Dim inner As T = FindControl(Of T)(c, text)
+            If inner IsNot Nothing Then Return inner
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>A new empty folder for a test's files.</summary>
+    Public Function NewFolder() As String
+        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "wtp_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(path)
+        Return path
+    End Function
+
+    ''' <summary>
+    ''' Writes a minimal .docx: one paragraph per entry of paragraphs, a page break before each
+    ''' entry that starts with a form feed, and docProps/app.xml with Pages only when pages is given.
+    ''' </summary>
+    Public Function MakeDocx(ByVal path As String, ByVal paragraphs As String(), Optional ByVal pages As Integer = -1, Optional ByVal padding As Integer = 0) As String
+        Using zip As ZipArchive = ZipFile.Open(path, ZipArchiveMode.Create)
+            Dim props As String = If(pages >= 0, "<Override PartName=""/docProps/app.xml"" ContentType=""application/vnd.openxmlformats-officedocument.extended-properties+xml""/>", "")
+            Dim rels As String = If(pages >= 0, "<Relationship Id=""rId2"" Type=""http://schemas.openxmlformats.org/officeDocument/2006/relationships/extended-properties"" Target=""docProps/app.xml""/>", "")
+            Write(zip, "[Content_Types].xml", "<?xml version=""1.0"" encoding=""UTF-8""?><Types xmlns=""http://schemas.openxmlformats.org/package/2006/content-types""><Default Extension=""rels"" ContentType=""application/vnd.openxmlformats-package.relationships+xml""/><Default Extension=""xml"" ContentType=""application/xml""/><Default Extension=""bin"" ContentType=""application/octet-stream""/><Override PartName=""/word/document.xml"" ContentType=""application/vnd.openxmlformats-officedocument.wordprocessingml.document.main+xml""/>" & props & "</Types>")
+            Write(zip, "_rels/.rels", "<?xml version=""1.0"" encoding=""UTF-8""?><Relationships xmlns=""http://schemas.openxmlformats.org/package/2006/relationships""><Relationship Id=""rId1"" Type=""http://schemas.openxmlformats.org/officeDocument/2006/relationships/officeDocument"" Target=""word/document.xml""/>" & rels & "</Relationships>")
+            Dim body As New Text.StringBuilder
+            For Each p As String In paragraphs
+                If p.StartsWith(vbFormFeed) Then body.Append("<w:p><w:r><w:br w:type=""page""/></w:r></w:p>")
+                body.Append("<w:p><w:r><w:t xml:space=""preserve"">" & Security.SecurityElement.Escape(p.TrimStart(CChar(vbFormFeed))) & "</w:t></w:r></w:p>")
+            Next
+            Write(zip, "word/document.xml", "<?xml version=""1.0"" encoding=""UTF-8""?><w:document xmlns:w=""http://schemas.openxmlformats.org/wordprocessingml/2006/main""><w:body>" & body.ToString() & "</w:body></w:document>")
+            If pages >= 0 Then Write(zip, "docProps/app.xml", "<?xml version=""1.0"" encoding=""UTF-8""?><Properties xmlns=""http://schemas.openxmlformats.org/officeDocument/2006/extended-properties""><Pages>" & pages & "</Pages></Properties>")
+            If padding > 0 Then
+                Dim noise(padding - 1) As Byte
+                Dim random As New Random(1)
+                random.NextBytes(noise)
+                Using entry As Stream = zip.CreateEntry("word/media/padding.bin", CompressionLevel.NoCompression).Open()
+                    entry.Write(noise, 0, noise.Length)
+                End Using
+            End If
+        End Using
+        Return path
+    End Function
+
+    Private Sub Write(ByVal zip As ZipArchive, ByVal name As String, ByVal text As String)
+        Using writer As New StreamWriter(zip.CreateEntry(name).Open())
+            writer.Write(text)
+        End Using
+    End Sub
+End Module
