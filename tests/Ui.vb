@@ -10,7 +10,7 @@ Imports Free_Docx_to_PDF_Converter.Free_Docx_to_PDF_Converter
 ''' they open through a timer that runs while the dialog's own loop pumps messages.
 ''' </summary>
 Public Module Ui
-    Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+    Public Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
 
     ''' <summary>A field, or a WithEvents control (a property in VB), of the form.</summary>
     Public Function Field(ByVal target As Object, ByVal name As String) As Object
@@ -65,28 +65,6 @@ Public Module Ui
         Loop
     End Sub
 
-    ''' <summary>
-    ''' When a form of type T (by name) opens, runs the action on it once. Returns the texts that
-    ''' the form showed in its controls.
-    ''' </summary>
-    Public Function OnOpen(ByVal typeName As String, ByVal action As Action(Of Form)) As List(Of String)
-        Dim seen As New List(Of String)
-        Dim timer As New Timer With {.Interval = 100}
-        AddHandler timer.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms
-                                       If f.GetType().Name = typeName AndAlso f.Visible Then
-                                           timer.Stop()
-                                           seen.Add(f.Text)
-                                           seen.AddRange(Texts(f))
-                                           action(f)
-                                           Return
-                                       End If
-                                   Next
-                               End Sub
-        timer.Start()
-        Return seen
-    End Function
-
     Public Function Texts(ByVal parent As Control) As IEnumerable(Of String)
         Dim all As New List(Of String)
         For Each c As Control In parent.Controls
@@ -104,6 +82,28 @@ Public Module Ui
         Next
         Return Nothing
     End Function
+
+    Public Function Grid(ByVal main As FrmMain) As DataGridView
+        Return Ctl(Of DataGridView)(main, "dgvContent")
+    End Function
+
+    Public Function Cell(ByVal main As FrmMain, ByVal row As Integer, ByVal column As String) As Object
+        Return Grid(main).Rows(row).Cells(column).Value
+    End Function
+
+    ''' <summary>Add Files, choosing the paths in its file dialog.</summary>
+    Public Sub AddFiles(ByVal main As FrmMain, ByVal dialogs As Dialogs, ParamArray paths As String())
+        dialogs.Files = paths
+        Click(main, "btnFileAdd_Click")
+    End Sub
+
+    ''' <summary>Convert Selected, then waits until BackgroundWorker1 has finished.</summary>
+    Public Sub ConvertSelected(ByVal main As FrmMain)
+        Click(main, "Button3_Click")
+        Dim worker As ComponentModel.BackgroundWorker = Ctl(Of ComponentModel.BackgroundWorker)(main, "BackgroundWorker1")
+        WaitFor(Function() Not worker.IsBusy)
+        Pump(200)
+    End Sub
 
     ''' <summary>A new empty folder for a test's files.</summary>
     Public Function NewFolder() As String
@@ -147,3 +147,43 @@ Public Module Ui
         End Using
     End Sub
 End Module
+
+''' <summary>
+''' Answers the dialogs that the program opens, as a user would: a message box is read and closed,
+''' the activation dialog is noted and closed, a file dialog takes Files and a folder dialog takes
+''' the folder set on it beforehand. A timer does it while the dialog's own loop pumps messages.
+''' </summary>
+Public Class Dialogs
+    Implements IDisposable
+
+    Public ReadOnly Seen As New List(Of String)
+    Public Files As String()
+    Private WithEvents Timer As New Timer With {.Interval = 100}
+
+    Public Sub New()
+        Timer.Start()
+    End Sub
+
+    Private Sub Answer(sender As Object, e As EventArgs) Handles Timer.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If Not f.Visible Then Continue For
+            Select Case f.GetType().Name
+                Case "MessageBoxForm"
+                    Seen.Add(CStr(f.GetType().GetField("msgbox_text", Flags).GetValue(f)))
+                    f.Close()
+                Case "frmActivation"
+                    Seen.Add(f.Name)
+                    f.Close()
+                Case "DialogForm"
+                    If f.Text = "Open" Then
+                        f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = String.Join(" ", Files.Select(Function(p) """" & p & """"))
+                    End If
+                    FindControl(Of Button)(f, If(f.Text = "Open", "Open", "OK")).PerformClick()
+            End Select
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Timer.Dispose()
+    End Sub
+End Class
