@@ -37,11 +37,12 @@ Public Module Ui
     End Sub
 
     ''' <summary>The main window as the program's start makes it: My.MyApplication.OnCreateMainForm.</summary>
-    Public Function StartMain() As FrmMain
+    Public Function StartMain(Optional ByVal beforeShown As Action(Of FrmMain) = Nothing) As FrmMain
         Dim appType As Type = GetType(FrmMain).Assembly.GetType("Free_Docx_to_PDF_Converter.My.MyApplication")
         Dim app As Object = Activator.CreateInstance(appType, True)
         Run(app, "OnCreateMainForm")
         Dim main As FrmMain = CType(appType.GetProperty("MainForm", Flags).GetValue(app), FrmMain)
+        If beforeShown IsNot Nothing Then AddHandler main.Load, Sub() beforeShown(main)
         main.Show()
         Pump(300)
         Return main
