@@ -89,11 +89,7 @@ Public Class FreeEditionTests
     ' activation dialog, and opens the folder.
     <Fact>
     Public Sub ConvertSelectedWritesThePdf()
-        Dim opened As String = Path.Combine(folder, "opened.txt")
-        Dim bin As String = NewFolder()
-        File.WriteAllText(Path.Combine(bin, "explorer"), "#!/bin/sh" & vbLf & "echo ""$@"" > " & opened & vbLf)
-        Process.Start("chmod", "+x " & Path.Combine(bin, "explorer")).WaitForExit()
-        Environment.SetEnvironmentVariable("PATH", bin & ":" & Environment.GetEnvironmentVariable("PATH"))
+        Dim opened As String = RecordCalls("explorer")
         Ctl(Of CheckBox)(main, "chkOFAC").Checked = True
 
         AddFiles(main, dialogs, MakeDocx(Path.Combine(folder, "letter.docx"), {"Dear reader, hello."}))
@@ -103,7 +99,7 @@ Public Class FreeEditionTests
         Assert.Equal({"Completed!", "100", "a"}, {Cell(main, 0, "Status"), Cell(main, 0, "Progress").ToString(), Cell(main, 0, "Cancel")})
         Assert.Contains("Dear reader, hello.", PdfText(Path.Combine(folder, "letter.pdf")))
         WaitFor(Function() File.Exists(opened), 10)
-        Assert.Equal(folder, File.ReadAllText(opened).Trim())
+        Assert.EndsWith("explorer " & folder, File.ReadAllText(opened).Trim())
     End Sub
 
     ' The free edition's checks in queueWork, one branch each.
@@ -138,7 +134,7 @@ Public Class FreeEditionTests
 
     Private Sub WaitForRowThreads()
         Dim threads As List(Of Threading.Thread) = CType(Field(main, "ts"), List(Of Threading.Thread))
-        WaitFor(Function() threads.Count = 0 OrElse Not threads.Last().IsAlive)
+        WaitFor(Function() {"Completed!", "Stopped"}.Contains(CStr(Cell(main, 0, "Status"))) AndAlso (threads.Count = 0 OrElse Not threads.Last().IsAlive))
         Pump(200)
     End Sub
 

@@ -89,7 +89,7 @@ Public Class LicensedOutputTests
     Private Sub Protect(ByVal owner As String, ByVal user As String)
         Start(0)
         ' The test host's start folder is not the program's: pdftk.exe is the copy beside the tests.
-        SetField(main, "pdftk", Path.Combine(Path.GetDirectoryName(GetType(LicensedOutputTests).Assembly.Location), "wordtopdf_core", "pdftk.exe"))
+        SetField(main, "pdftk", Path.Combine(ProgramFolder, "wordtopdf_core", "pdftk.exe"))
         SetField(main, "PP", True)
         Ctl(Of TextBox)(main, "txtOP").Text = owner
         Ctl(Of TextBox)(main, "txtUP").Text = user

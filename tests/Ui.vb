@@ -12,6 +12,11 @@ Imports Free_Docx_to_PDF_Converter.Free_Docx_to_PDF_Converter
 Public Module Ui
     Public Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
 
+    Sub New()
+        ' The program's settings in this run start new, in a folder of the run's own.
+        Environment.SetEnvironmentVariable("XDG_DATA_HOME", NewFolder())
+    End Sub
+
     ''' <summary>A field, or a WithEvents control (a property in VB), of the form.</summary>
     Public Function Field(ByVal target As Object, ByVal name As String) As Object
         Dim p As PropertyInfo = target.GetType().GetProperty(name, Flags)
@@ -38,6 +43,10 @@ Public Module Ui
 
     ''' <summary>The main window as the program's start makes it: My.MyApplication.OnCreateMainForm.</summary>
     Public Function StartMain(Optional ByVal beforeShown As Action(Of FrmMain) = Nothing) As FrmMain
+        ' The first start's upgrade and update check are tried out of process (StartTests); here the
+        ' settings are upgraded and the last check is recent.
+        Settings()("UpdateSettings") = False
+        Settings()("lastUpdateDate") = Date.Now
         Dim appType As Type = GetType(FrmMain).Assembly.GetType("Free_Docx_to_PDF_Converter.My.MyApplication")
         Dim app As Object = Activator.CreateInstance(appType, True)
         Run(app, "OnCreateMainForm")
@@ -106,6 +115,50 @@ Public Module Ui
         Pump(200)
     End Sub
 
+    ''' <summary>
+    ''' Puts a program of that name first on PATH; it writes its name and arguments to the file
+    ''' whose path is returned.
+    ''' </summary>
+    Public Function RecordCalls(ByVal program As String) As String
+        Dim bin As String = NewFolder()
+        Dim script As String = Path.Combine(bin, program)
+        Directory.CreateDirectory(Path.GetDirectoryName(script))
+        File.WriteAllText(script, "#!/bin/sh" & vbLf & "echo ""$0 $*"" >> " & bin & "/calls" & vbLf)
+        Process.Start("chmod", "+x """ & script & """").WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", bin & ":" & Environment.GetEnvironmentVariable("PATH"))
+        Return Path.Combine(bin, "calls")
+    End Function
+
+    ''' <summary>The program's folder: the build output beside the tests.</summary>
+    Public ReadOnly Property ProgramFolder As String = Path.GetDirectoryName(GetType(Ui).Assembly.Location)
+
+    ''' <summary>
+    ''' Starts the program itself, as the README's start command does, with its settings under
+    ''' dataHome; its console output is collected in output.
+    ''' </summary>
+    Public Function StartProgram(ByVal dataHome As String, ByVal output As Text.StringBuilder, ParamArray args As String()) As Process
+        Dim psi As New ProcessStartInfo("mono", """" & Path.Combine(ProgramFolder, "FreeDocxtoPDFConverter.exe") & """ " & String.Join(" ", args)) With {
+            .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
+        psi.EnvironmentVariables("XDG_DATA_HOME") = dataHome
+        psi.EnvironmentVariables("MONO_IOMAP") = "all"
+        Dim program As Process = Process.Start(psi)
+        Dim collect As DataReceivedEventHandler = Sub(sender, e)
+                                                      SyncLock output
+                                                          output.AppendLine(e.Data)
+                                                      End SyncLock
+                                                  End Sub
+        AddHandler program.OutputDataReceived, collect
+        AddHandler program.ErrorDataReceived, collect
+        program.BeginOutputReadLine()
+        program.BeginErrorReadLine()
+        Return program
+    End Function
+
+    ''' <summary>The program's My.Settings.</summary>
+    Public Function Settings() As Configuration.ApplicationSettingsBase
+        Return CType(GetType(FrmMain).Assembly.GetType("Free_Docx_to_PDF_Converter.My.MySettings").GetProperty("Default").GetValue(Nothing), Configuration.ApplicationSettingsBase)
+    End Function
+
     ''' <summary>A new empty folder for a test's files.</summary>
     Public Function NewFolder() As String
         Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "wtp_" & Guid.NewGuid().ToString("N"))
@@ -159,6 +212,8 @@ Public Class Dialogs
 
     Public ReadOnly Seen As New List(Of String)
     Public Files As String()
+    ''' <summary>Runs in the activation dialog before it is closed.</summary>
+    Public OnActivation As Action(Of Form)
     Private WithEvents Timer As New Timer With {.Interval = 100}
 
     Public Sub New()
@@ -174,6 +229,10 @@ Public Class Dialogs
                     f.Close()
                 Case "frmActivation"
                     Seen.Add(f.Name)
+                    OnActivation?.Invoke(f)
+                    f.Close()
+                Case "Help"
+                    Seen.AddRange(Texts(f))
                     f.Close()
                 Case "DialogForm"
                     If f.Text = "Open" Then

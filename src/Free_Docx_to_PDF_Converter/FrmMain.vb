@@ -958,9 +958,11 @@ Public Class FrmMain
 
         Try
             ' The date is saved before updater.exe starts, so a failed launch still postpones the
-            ' next automatic check.
-            My.Settings.lastUpdateDate = DateTime.Now()
-            My.Settings.Save()
+            ' next automatic check. This thread and ShowMessage save the same file, one at a time.
+            SyncLock My.Settings
+                My.Settings.lastUpdateDate = DateTime.Now()
+                My.Settings.Save()
+            End SyncLock
 
             Dim pathToExe As String = Path.Combine(Application.StartupPath, "updater.exe")
             Dim proc As Process = Process.Start(pathToExe, """/silentall"" ""-nofreqcheck"" ""-nogui""")
@@ -1402,8 +1404,10 @@ Public Class FrmMain
 
         ' Each call stores the offer choice in luminatiAccepted, which Load reads after an upgrade
         ' to resume the offer.
-        My.Settings.luminatiAccepted = BrightDataWrapper.BrightDataWrapper.ChoiceState()
-        My.Settings.Save()
+        SyncLock My.Settings
+            My.Settings.luminatiAccepted = BrightDataWrapper.BrightDataWrapper.ChoiceState()
+            My.Settings.Save()
+        End SyncLock
     End Sub
 
     ''' <summary>
