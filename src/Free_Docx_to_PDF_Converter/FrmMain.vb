@@ -1289,8 +1289,9 @@ Public Class FrmMain
     End Sub
 
     Private Sub ExitToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExitToolStripMenuItem.Click
-        ' Application.Exit raises FormClosing, which ends the process.
-        Application.Exit()
+        ' Ends the process as btnClose does. (Application.Exit, whose FormClosing ends it, hangs
+        ' under Mono.)
+        Environment.Exit(0)
     End Sub
 
     Private Sub lblCaption_MouseDown(sender As Object, e As MouseEventArgs) Handles lblCaption.MouseDown
