@@ -37,7 +37,9 @@ Public Class frmActivation
     Public Shared Function InternetConnection() As Boolean
         Try
             Dim webClient As New Net.WebClient
-            webClient.OpenRead("https://google.com")
+            ' The stream is closed, so that each check gives its connection back.
+            Using webClient.OpenRead("https://google.com")
+            End Using
             Return True
         Catch
             Return False
