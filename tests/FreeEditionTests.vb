@@ -57,9 +57,15 @@ Public Class FreeEditionTests
         Assert.Contains("Please upgrade to convert more than one file at once.", dialogs.Seen)
     End Sub
 
-    ' J4: Customize without a folder converts nothing; Browse... chooses the folder written to.
+    ' J4: Customize without a folder converts nothing; Browse..., drawn right of the folder box and
+    ' clear of both protection panels, chooses the folder written to.
     <Fact>
     Public Sub OutputFolderIsChosenWithBrowse()
+        Dim browse As Button = Ctl(Of Button)(main, "btnBrowse")
+        Assert.True(browse.Left >= Ctl(Of TextBox)(main, "txtOutFolder").Right)
+        For Each panel As String In {"proDisabled", "proEnabled"}
+            Assert.False(browse.Bounds.IntersectsWith(Ctl(Of Panel)(main, panel).Bounds), panel)
+        Next
         Dim source As String = MakeDocx(Path.Combine(folder, "report.docx"), {"Quarterly report"})
         AddFiles(main, dialogs, source)
         Ctl(Of RadioButton)(main, "rbCustom").Checked = True
