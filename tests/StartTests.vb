@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Text.RegularExpressions
 Imports Free_Docx_to_PDF_Converter.Free_Docx_to_PDF_Converter
 
-''' <summary>J1, J17's start-up update check, J19's /startup and close, J20.</summary>
+''' <summary>J1, J17's start-up update check and tray Exit, J19's /startup and close, J20.</summary>
 Public Class StartTests
     ' J1: the program's start makes FrmMain; with no licence the status link asks for activation.
     <Fact>
@@ -75,6 +75,30 @@ Public Class StartTests
         Return window
     End Function
 
+    ''' <summary>
+    ''' Opens the tray icon's menu, the icon docked last in trayer's panel, and clicks its item of
+    ''' that number (0 Show, 3 Exit, of four).
+    ''' </summary>
+    Private Shared Sub TrayMenu(ByVal item As Integer)
+        Dim icon As Match = Nothing
+        WaitFor(Function()
+                    Dim panel As String = Run("xdotool", "search --classname ^panel$").Trim()
+                    icon = Regex.Matches(Run("xwininfo", "-children -id " & panel), "\s0x(\w+) .*?\s(\d\d+)x(\d+)\+-?\d+\+-?\d+\s+\+(\d+)\+(\d+)").Cast(Of Match)().OrderBy(Function(m) Convert.ToInt64(m.Groups(1).Value, 16)).LastOrDefault()
+                    Return icon IsNot Nothing
+                End Function, 30)
+        Dim before As String() = Visible()
+        Run("xdotool", String.Format("mousemove {0} {1} click 3", CInt(icon.Groups(4).Value) + CInt(icon.Groups(2).Value) \ 2, CInt(icon.Groups(5).Value) + CInt(icon.Groups(3).Value) \ 2))
+        WaitFor(Function() Visible().Except(before).Any(), 10)
+        ' The menu: the tallest of the windows that opened (a tooltip may open too).
+        Dim at As Match = Visible().Except(before).Select(Function(w) Regex.Match(Run("xdotool", "getwindowgeometry --shell " & w), "X=(\d+)\s+Y=(\d+)\s+WIDTH=(\d+)\s+HEIGHT=(\d+)")).OrderBy(Function(m) CInt(m.Groups(4).Value)).Last()
+        Run("xdotool", String.Format("mousemove {0} {1} click 1", CInt(at.Groups(1).Value) + CInt(at.Groups(3).Value) \ 3, CInt(at.Groups(2).Value) + CInt(at.Groups(4).Value) * (2 * item + 1) \ 8))
+    End Sub
+
+    ''' <summary>The top-level windows shown now.</summary>
+    Private Shared Function Visible() As String()
+        Return Run("xdotool", "search --onlyvisible --maxdepth 1 --classname """"").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
+    End Function
+
     ' J19: /startup starts the window minimized and out of the taskbar.
     <Fact>
     Public Sub StartupArgumentStartsMinimized()
@@ -88,5 +112,36 @@ Public Class StartTests
                 program.WaitForExit()
             End Try
         End Using
+    End Sub
+
+    ''' <summary>Starts the program, ends it with close, and checks that it ends at once with 0.</summary>
+    Private Shared Sub EndsAtOnce(ByVal close As Action(Of String))
+        Using program As Process = StartProgram(NewFolder(), New Text.StringBuilder)
+            Try
+                Dim window As String = MainWindow("Normal")
+                Pump(2000)
+                close(window)
+                Assert.True(program.WaitForExit(10000))
+                Assert.Equal(0, program.ExitCode)
+            Finally
+                If Not program.HasExited Then program.Kill()
+            End Try
+        End Using
+    End Sub
+
+    ' J19: the close button ends the program while its tray icon is shown.
+    <Fact>
+    Public Sub CloseButtonEndsTheProgram()
+        ' The button's place in the designer (1021, 12; 23 by 21) in a 1060 wide window, scaled.
+        EndsAtOnce(Sub(window)
+                       Dim width As Integer = CInt(Regex.Match(Run("xdotool", "getwindowgeometry --shell " & window), "WIDTH=(\d+)").Groups(1).Value)
+                       Run("xdotool", String.Format("mousemove --window {0} {1} {2} click 1", window, width * 2065 \ 2120, width * 45 \ 2120))
+                   End Sub)
+    End Sub
+
+    ' J17: the tray's Exit ends the program.
+    <Fact>
+    Public Sub TrayExitEndsTheProgram()
+        EndsAtOnce(Sub(window) TrayMenu(3))
     End Sub
 End Class

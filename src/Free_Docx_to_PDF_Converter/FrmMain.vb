@@ -84,7 +84,9 @@ Public Class FrmMain
 
     Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
         ' Environment.Exit ends the process at once, including conversion threads. Those threads
-        ' are foreground threads and would otherwise keep the process alive.
+        ' are foreground threads and would otherwise keep the process alive. The tray icon is
+        ' taken away first: under Mono, a shown icon makes Environment.Exit crash or hang.
+        NotifyIcon1.Visible = False
         Environment.Exit(0)
     End Sub
 
@@ -1290,7 +1292,8 @@ Public Class FrmMain
 
     Private Sub ExitToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExitToolStripMenuItem.Click
         ' Ends the process as btnClose does. (Application.Exit, whose FormClosing ends it, hangs
-        ' under Mono.)
+        ' under Mono.) The tray icon is taken away first, as in btnClose_Click.
+        NotifyIcon1.Visible = False
         Environment.Exit(0)
     End Sub
 
@@ -1444,6 +1447,7 @@ Public Class FrmMain
     End Sub
 
     Private Sub FrmMain_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
+        NotifyIcon1.Visible = False
         End
         Environment.Exit(0)
     End Sub
