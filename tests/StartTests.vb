@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Text.RegularExpressions
 Imports Free_Docx_to_PDF_Converter.Free_Docx_to_PDF_Converter
 
-''' <summary>J1, J17's start-up update check and tray Exit, J19's /startup and close, J20.</summary>
+''' <summary>J1, J17's start-up update check, tray Show and Exit, J19's /startup and close, J20.</summary>
 Public Class StartTests
     ' J1: the program's start makes FrmMain; with no licence the status link asks for activation.
     <Fact>
@@ -99,14 +99,24 @@ Public Class StartTests
         Return Run("xdotool", "search --onlyvisible --maxdepth 1 --classname """"").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
     End Function
 
-    ' J19: /startup starts the window minimized and out of the taskbar.
+    ' J1, J17, J19, J20: /startup starts the window minimized and out of the taskbar, and the start
+    ' completes; the tray's Show brings it back, normal, in the taskbar, its controls made once.
     <Fact>
-    Public Sub StartupArgumentStartsMinimized()
-        Using program As Process = StartProgram(NewFolder(), New Text.StringBuilder, "/startup")
+    Public Sub StartupArgumentStartsMinimizedAndTrayShowRestores()
+        Dim output As New Text.StringBuilder
+        Using program As Process = StartProgram(NewFolder(), output, "/startup")
             Try
                 Dim state As String = Run("xprop", "-id " & MainWindow("Iconic") & " _NET_WM_STATE")
                 Assert.Contains("_NET_WM_STATE_HIDDEN", state)
                 Assert.Contains("_NET_WM_STATE_SKIP_TASKBAR", state)
+                WaitFor(Function() output.ToString().Contains("dt=Word%20to%20PDF%20Converter%2015.0"), 30)
+
+                TrayMenu(0)
+                MainWindow("Normal")
+                Pump(2000)
+                Dim window As String = MainWindow("Normal")
+                Assert.DoesNotContain("_NET_WM_STATE_SKIP_TASKBAR", Run("xprop", "-id " & window & " _NET_WM_STATE"))
+                Assert.Single(Regex.Matches(Run("xwininfo", "-tree -id " & window), """Output Format :"""))
             Finally
                 program.Kill()
                 program.WaitForExit()

@@ -68,7 +68,25 @@ Public Class FrmMain
     Dim forced As Boolean = False
     Dim appVersion As Integer = 0
     Dim apploaded As Boolean = False
+    Dim loadDone As Boolean = False
     Public Property CornerRadius As CornerRadius
+
+    ''' <summary>
+    ''' Under Mono a new ShowInTaskbar makes the window again, and the controls in it would be made
+    ''' twice, the old ones left blank on top. They are set aside while the window is made.
+    ''' </summary>
+    Public Shadows Property ShowInTaskbar As Boolean
+        Get
+            Return MyBase.ShowInTaskbar
+        End Get
+        Set(value As Boolean)
+            If value = MyBase.ShowInTaskbar Then Return
+            Dim parts As Control() = Controls.Cast(Of Control)().ToArray()
+            Controls.Clear()
+            MyBase.ShowInTaskbar = value
+            Controls.AddRange(parts)
+        End Set
+    End Property
 
     Private Sub worker_ProgressChanged(sender As Object, e As ProgressChangedEventArgs)
 
@@ -883,6 +901,10 @@ Public Class FrmMain
     End Sub
 
     Private Sub FrmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Mono makes the window again, and raises Load again, when ShowInTaskbar changes: the start
+        ' runs once.
+        If loadDone Then Return
+        loadDone = True
 
         ' When UpdateSettings is set, Upgrade copies values from the previous version's settings.
         ' The flag is then saved as False so the copy runs once.
@@ -928,8 +950,13 @@ Public Class FrmMain
         For intX = 0 To CommandLineArgs.GetUpperBound(0)
             System.Console.WriteLine(CommandLineArgs(intX) & vbCrLf)
             If String.Equals(CommandLineArgs(intX), "/startup") Then
-                WindowState = FormWindowState.Minimized
-                ShowInTaskbar = False
+                ' Applied once the window is shown: under Mono a new ShowInTaskbar inside Load
+                ' hangs or leaves a second window, and the start's activation would restore a
+                ' window minimized here.
+                BeginInvoke(Sub()
+                                ShowInTaskbar = False
+                                WindowState = FormWindowState.Minimized
+                            End Sub)
             End If
         Next
 
