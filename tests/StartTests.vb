@@ -90,9 +90,14 @@ Public Class StartTests
         Run("xdotool", String.Format("mousemove {0} {1} click 3", CInt(icon.Groups(4).Value) + CInt(icon.Groups(2).Value) \ 2, CInt(icon.Groups(5).Value) + CInt(icon.Groups(3).Value) \ 2))
         WaitFor(Function() Visible().Except(before).Any(), 10)
         ' The menu: the tallest of the windows that opened (a tooltip may open too).
-        Dim at As Match = Visible().Except(before).Select(Function(w) Regex.Match(Run("xdotool", "getwindowgeometry --shell " & w), "X=(\d+)\s+Y=(\d+)\s+WIDTH=(\d+)\s+HEIGHT=(\d+)")).OrderBy(Function(m) CInt(m.Groups(4).Value)).Last()
+        Dim at As Match = Visible().Except(before).Select(AddressOf Geometry).OrderBy(Function(m) CInt(m.Groups(4).Value)).Last()
         Run("xdotool", String.Format("mousemove {0} {1} click 1", CInt(at.Groups(1).Value) + CInt(at.Groups(3).Value) \ 3, CInt(at.Groups(2).Value) + CInt(at.Groups(4).Value) * (2 * item + 1) \ 8))
     End Sub
+
+    ''' <summary>A window's place and size: groups 1 to 4 hold X, Y, WIDTH and HEIGHT.</summary>
+    Private Shared Function Geometry(ByVal window As String) As Match
+        Return Regex.Match(Run("xdotool", "getwindowgeometry --shell " & window), "X=(\d+)\s+Y=(\d+)\s+WIDTH=(\d+)\s+HEIGHT=(\d+)")
+    End Function
 
     ''' <summary>The top-level windows shown now.</summary>
     Private Shared Function Visible() As String()
@@ -144,7 +149,7 @@ Public Class StartTests
     Public Sub CloseButtonEndsTheProgram()
         ' The button's place in the designer (1021, 12; 23 by 21) in a 1060 wide window, scaled.
         EndsAtOnce(Sub(window)
-                       Dim width As Integer = CInt(Regex.Match(Run("xdotool", "getwindowgeometry --shell " & window), "WIDTH=(\d+)").Groups(1).Value)
+                       Dim width As Integer = CInt(Geometry(window).Groups(3).Value)
                        Run("xdotool", String.Format("mousemove --window {0} {1} {2} click 1", window, width * 2065 \ 2120, width * 45 \ 2120))
                    End Sub)
     End Sub
