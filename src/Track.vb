@@ -54,7 +54,6 @@ Public NotInheritable Class Track
             request.Parameters.Add(New GoogleMeasurementProtocol.Parameters.ContentInformation.DocumentTitle(page))
             Dim camp = New ClientId(clientGuid)
             request.Get(camp)
-            request.PostAsync(camp)
         Catch ex As Exception
             Console.WriteLine(ex)
         End Try

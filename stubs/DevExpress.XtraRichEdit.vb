@@ -26,12 +26,13 @@ Namespace DevExpress.XtraRichEdit
     End Structure
 
     ''' <summary>
-    ''' Holds only the loaded document's path, so SaveDocument still works after Dispose.
+    ''' Holds only the loaded document's path. After Dispose it can export and save nothing.
     ''' </summary>
     Public Class RichEditDocumentServer
         Implements IDisposable
 
         Private documentPath As String
+        Private disposed As Boolean
 
         ''' <summary>
         ''' A missing file, a .docx that is not a Word package or a .doc that is not a compound
@@ -67,6 +68,7 @@ Namespace DevExpress.XtraRichEdit
         End Sub
 
         Private Function Convert(ByVal filter As String, ByVal extension As String) As Byte()
+            If disposed Then Throw New ObjectDisposedException(NameOf(RichEditDocumentServer))
             If documentPath Is Nothing Then Throw New InvalidOperationException("No document is loaded.")
             Dim work As String = Path.Combine(Path.GetTempPath(), "richedit_" & Guid.NewGuid().ToString("N"))
             Directory.CreateDirectory(work)
@@ -91,6 +93,7 @@ Namespace DevExpress.XtraRichEdit
         End Function
 
         Public Sub Dispose() Implements IDisposable.Dispose
+            disposed = True
         End Sub
     End Class
 

@@ -3,7 +3,6 @@
 Imports System.Collections.Generic
 Imports System.Linq
 Imports System.Net
-Imports System.Threading.Tasks
 Imports GoogleMeasurementProtocol.Parameters
 Imports GoogleMeasurementProtocol.Parameters.User
 Imports GoogleMeasurementProtocol.Requests
@@ -86,7 +85,6 @@ Namespace GoogleMeasurementProtocol.Requests
     Public Interface IGoogleAnalyticsRequest
         ReadOnly Property Parameters As List(Of Parameter)
         Sub [Get](ByVal clientId As ClientId)
-        Function PostAsync(ByVal clientId As ClientId) As Task
     End Interface
 
     Friend Class GoogleAnalyticsRequest
@@ -107,11 +105,6 @@ Namespace GoogleMeasurementProtocol.Requests
         Public Sub [Get](ByVal clientId As ClientId) Implements IGoogleAnalyticsRequest.Get
             Console.WriteLine("GET {0}?{1}", url, Hit(clientId))
         End Sub
-
-        Public Function PostAsync(ByVal clientId As ClientId) As Task Implements IGoogleAnalyticsRequest.PostAsync
-            Console.WriteLine("POST {0} {1}", url, Hit(clientId))
-            Return Task.CompletedTask
-        End Function
     End Class
 
 End Namespace

@@ -140,8 +140,20 @@ Public Class FreeEditionTests
 
     Private Sub WaitForRowThreads()
         Dim threads As List(Of Threading.Thread) = CType(Field(main, "ts"), List(Of Threading.Thread))
-        WaitFor(Function() {"Completed!", "Stopped"}.Contains(CStr(Cell(main, 0, "Status"))) AndAlso (threads.Count = 0 OrElse Not threads.Last().IsAlive))
+        WaitFor(Function() {"Completed!", "Stopped"}.Contains(CStr(Cell(main, 0, "Status"))) AndAlso threads.ToArray().All(Function(t) Not t.IsAlive))
         Pump(200)
+    End Sub
+
+    ''' <summary>A document of 1,500 pages, long to convert.</summary>
+    Private Function Book(ByVal name As String, Optional ByVal pages As Integer = -1) As String
+        Dim text = Enumerable.Range(1, 1500).Select(Function(n) vbFormFeed & String.Concat(Enumerable.Repeat("Lorem ipsum dolor sit amet. ", 80)))
+        Return MakeDocx(Path.Combine(folder, name), text.ToArray(), pages)
+    End Function
+
+    Private Sub AddRows(ParamArray sources As String())
+        For Each source In sources
+            Grid(main).Rows.Add(New Object() {True, Path.GetFileName(source), 0, "1 KB", "Idle", source, "4", False})
+        Next
     End Sub
 
     ' J11: a row's own button converts that row alone, on its own thread.
@@ -158,8 +170,7 @@ Public Class FreeEditionTests
     ' J11: "<" stops the row's conversion; a click in another column toggles the mark.
     <Fact>
     Public Sub RowButtonStopsItsConversionAndOtherCellsToggleTheMark()
-        Dim pages = Enumerable.Range(1, 1500).Select(Function(n) vbFormFeed & String.Concat(Enumerable.Repeat("Lorem ipsum dolor sit amet. ", 80)))
-        AddFiles(main, dialogs, MakeDocx(Path.Combine(folder, "book.docx"), pages.ToArray()))
+        AddFiles(main, dialogs, Book("book.docx"))
         ClickCell(0, 6)
         WaitFor(Function() CStr(Cell(main, 0, "Status")) = "Saving...")
         ClickCell(0, 6)
@@ -170,6 +181,37 @@ Public Class FreeEditionTests
         Assert.False(CBool(Cell(main, 0, "Check")))
         ClickCell(0, 3)
         Assert.True(CBool(Cell(main, 0, "Check")))
+    End Sub
+
+    ' J11: "<" stops its own row while other rows convert, also after another row has finished.
+    <Fact>
+    Public Sub RowButtonsStopTheirOwnRows()
+        AddRows(Book("first.docx"), MakeDocx(Path.Combine(folder, "memo.docx"), {"Memo"}), Book("third.docx"))
+        ClickCell(0, 6)
+        ClickCell(1, 6)
+        WaitFor(Function() {0, 1}.All(Function(r) CStr(Cell(main, r, "Status")) = "Saving..."))
+        ClickCell(0, 6)
+        ClickCell(2, 6)
+        WaitFor(Function() CStr(Cell(main, 1, "Status")) = "Completed!" AndAlso CStr(Cell(main, 2, "Status")) = "Saving...")
+        ' The second row's thread ends after its status, once the window has reset the progress bar.
+        Pump(1000)
+        ClickCell(2, 6)
+        WaitForRowThreads()
+
+        Assert.Equal({"Stopped", "Completed!", "Stopped"}, {0, 1, 2}.Select(Function(r) Cell(main, r, "Status")))
+    End Sub
+
+    ' J6, J11: "<" on the row that Convert Selected's run converts stops that row; the run goes on.
+    <Fact>
+    Public Sub RowButtonStopsTheQueuedRunsRow()
+        AddRows(Book("book.docx", 5), MakeDocx(Path.Combine(folder, "memo.docx"), {"Memo"}, 5))
+        Click(main, "Button3_Click")
+        WaitFor(Function() CStr(Cell(main, 0, "Status")) = "Saving...")
+        ClickCell(0, 6)
+        Dim worker As ComponentModel.BackgroundWorker = Ctl(Of ComponentModel.BackgroundWorker)(main, "BackgroundWorker1")
+        WaitFor(Function() Not worker.IsBusy)
+
+        Assert.Equal({"Stopped", "4", "Completed!"}, {Cell(main, 0, "Status"), Cell(main, 0, "Cancel"), Cell(main, 1, "Status")})
     End Sub
 
     ' J12: Remove Completed takes every finished row; Remove Selected takes the marked rows that

@@ -67,7 +67,7 @@ Public Class LicensedOutputTests
     End Sub
 
     ' J9: word count: NAME.txt per document and frmStats listing each count and the total, counted
-    ' as queueWork counts (lines joined, split on single spaces).
+    ' as queueWork counts (lines joined with a space, split on single spaces).
     <Fact>
     Public Sub WordCount()
         Start(4)
@@ -81,7 +81,7 @@ Public Class LicensedOutputTests
                     stats = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Name = "frmStats")
                     Return stats IsNot Nothing
                 End Function, 10)
-        Assert.Equal({"one: 3", "two: 2", "Total Words: 5"}, Ctl(Of TextBox)(stats, "txtStats").Lines.Where(Function(l) l <> ""))
+        Assert.Equal({"one: 3", "two: 3", "Total Words: 6"}, Ctl(Of TextBox)(stats, "txtStats").Lines.Where(Function(l) l <> ""))
         Assert.True(File.Exists(Path.Combine(folder, "two.txt")))
         stats.Dispose()
     End Sub
@@ -100,7 +100,8 @@ Public Class LicensedOutputTests
     End Sub
 
     ' J10: owner and user passwords give NAME_protected.pdf, made by pdftk, which asks for the user
-    ' password; a double quote in a password reaches pdftk intact.
+    ' password; a double quote in a password reaches pdftk intact. Protecting it again into the same
+    ' folder replaces it, and the queue goes on.
     <Fact>
     Public Sub ProtectedPdf()
         Protect("owner-pw", "us""er")
@@ -111,6 +112,12 @@ Public Class LicensedOutputTests
             Assert.Contains("Top secret", reader.GetPageReader(0).GetText())
         End Using
         Assert.True(File.Exists(Path.Combine(folder, "secret.pdf")))
+
+        For Each source In {Path.Combine(folder, "secret.docx"), Document("other.docx", "Other")}
+            Grid(main).Rows.Add(New Object() {True, Path.GetFileName(source), 0, "1 KB", "Idle", source, "4", False})
+        Next
+        ConvertSelected(main)
+        Assert.Equal({"Completed!", "Completed!"}, {Cell(main, 1, "Status"), Cell(main, 2, "Status")})
     End Sub
 
     ' J10: the password rules stop Convert Selected with a message and convert nothing.

@@ -35,7 +35,8 @@ Public Class StartTests
     End Function
 
     ' J1, J17, J20: the first start stores a client GUID, checks for updates (updater.exe with its
-    ' three arguments) and sends its page views with that GUID; a start soon after checks nothing.
+    ' three arguments) and sends each page view once, with that GUID; a start soon after checks
+    ' nothing.
     <Fact>
     Public Sub FirstStartChecksForUpdatesAndTracksPageViews()
         Dim dataHome As String = NewFolder()
@@ -50,6 +51,7 @@ Public Class StartTests
         Assert.DoesNotContain("update-check", second)
         Assert.DoesNotContain("updater.exe", second)
         Assert.Contains("dp=app-started&dt=App%20Started&cid=" & guid, second)
+        Assert.Single(Regex.Matches(second, "dp=app-started").Cast(Of Match)())
     End Sub
 
     Private Shared Function Run(ByVal program As String, ByVal arguments As String) As String

@@ -21,7 +21,8 @@ Public Class FrmMain
     Private success As Boolean
     Dim selectedfiles As List(Of Integer)
     ''' <summary>
-    ''' th holds threads started by startParallel. ts holds threads started from a row's own button.
+    ''' th holds threads started by startParallel, or a queued run's thread. ts holds threads started
+    ''' from a row's own button.
     ''' </summary>
     Dim th As New List(Of Threading.Thread)
     Dim ts As New List(Of Threading.Thread)
@@ -213,14 +214,16 @@ Public Class FrmMain
     End Sub
 
     ''' <summary>
-    ''' Starts parallelWork for one row and appends its thread to ts. tsIndex counts threads added
-    ''' since the last reset, so ts(tsIndex - 1) is the newest thread.
+    ''' Starts parallelWork for one row and appends its thread, named after the row, to ts.
+    ''' tsIndex counts the threads in ts, so ts(tsIndex - 1) is the newest thread.
     ''' </summary>
     Private Function startProcess(ByVal rIndex As Integer) As Boolean
         Try
-            ts.Add(New System.Threading.Thread(New System.Threading.ParameterizedThreadStart(Sub(a) parallelWork(a))))
-            ts(tsIndex).Start(rIndex)
-            tsIndex += 1
+            SyncLock ts
+                ts.Add(New System.Threading.Thread(New System.Threading.ParameterizedThreadStart(Sub(a) parallelWork(a))) With {.Name = CStr(rIndex)})
+                ts(tsIndex).Start(rIndex)
+                tsIndex += 1
+            End SyncLock
             success = True
         Catch ex As Exception
             success = False
@@ -229,14 +232,18 @@ Public Class FrmMain
     End Function
 
     ''' <summary>
-    ''' Aborts the newest thread in ts, which belongs to the row started most recently. That row may
-    ''' differ from rIndex, the row whose cells are updated.
+    ''' Aborts the newest thread in ts that was started for row rIndex, the row whose cells are
+    ''' updated.
     ''' </summary>
     Private Function killSingleProcess(ByVal rIndex As Integer) As Boolean
         Dim rowSelected As DataGridViewRow = dgvContent.Rows(rIndex)
+        Dim rowThread As Threading.Thread
         Try
-            If ts(tsIndex - 1).IsAlive Then
-                ts(tsIndex - 1).Abort()
+            SyncLock ts
+                rowThread = ts.FindLast(Function(t) t.Name = CStr(rIndex))
+            End SyncLock
+            If rowThread.IsAlive Then
+                rowThread.Abort()
                 rowSelected.Cells("Status").Value = "Stopped"
                 rowSelected.Cells("Progress").Value = 0
                 Return True
@@ -249,8 +256,9 @@ Public Class FrmMain
     End Function
 
     ''' <summary>
-    ''' A row's position in selectedfiles is used as its index in th, which startParallel fills in
-    ''' list order. A row not in selectedfiles gives -1, the lookup throws, and False is returned.
+    ''' A row's position in selectedfiles is used as its index in th, which startParallel or a queued
+    ''' run fills in list order. A row not in selectedfiles gives -1, the lookup throws, and False is
+    ''' returned.
     ''' </summary>
     Private Function killProcess(ByVal rIndex As Integer) As Boolean
         Dim selectedServer As Integer = selectedfiles.IndexOf(rIndex)
@@ -396,7 +404,18 @@ Public Class FrmMain
         ' Word totals restart for each run.
         wordCount = New StringBuilder
         wordCountTotal = 0
-        queueWork(selectedfiles)
+        ' The queued rows are converted on this thread, so th holds it at each row's place for
+        ' killProcess. A row's Stop aborts it there, and queueWork goes on with the rows still Idle.
+        th.AddRange(Enumerable.Repeat(Thread.CurrentThread, selectedfiles.Count))
+        Do
+            Try
+                queueWork(selectedfiles)
+                Exit Do
+            Catch ex As ThreadAbortException
+                Thread.ResetAbort()
+            End Try
+        Loop
+        th.Clear()
     End Sub
 
     Private Sub BackgroundWorker1_ProgressChanged(sender As Object, e As System.ComponentModel.ProgressChangedEventArgs) Handles BackgroundWorker1.ProgressChanged
@@ -536,10 +555,11 @@ Public Class FrmMain
                         ' the extension. For example, Report.docx gives Report.pdf and
                         ' Report_protected.pdf.
                         Dim savePath As String = IIf(isSourceFolder, System.IO.Path.GetDirectoryName(rowSelected.Cells("FileAddress").Value), txtOutFolder.Text) & "\" & System.IO.Path.GetFileNameWithoutExtension(rowSelected.Cells("FileAddress").Value) & "_protected" & extnsion
-                        ' File.Copy without overwrite throws if the _protected file already
-                        ' exists. The outer Catch then marks the row "Stopped".
-                        System.IO.File.Copy(outputFile, savePath)
+                        ' An earlier _protected file of the same name is replaced, as the PDF is.
+                        System.IO.File.Copy(outputFile, savePath, True)
                     End If
+                    System.IO.File.Delete(origFile)
+                    System.IO.File.Delete(outputFile)
                 End If
             Else
                 docServers(i).SaveDocument(String.Format("{0}\{1}", IIf(isSourceFolder, System.IO.Path.GetDirectoryName(rowSelected.Cells("FileAddress").Value), txtOutFolder.Text), System.IO.Path.GetFileNameWithoutExtension(rowSelected.Cells("FileAddress").Value)) & extnsion, docFormat)
@@ -573,9 +593,11 @@ Public Class FrmMain
         End If
 
         Invoke(New MethodInvoker(Sub() ProgressBarAll.Value = 0))
-        ' Resets the single-row thread list and tsIndex to 0 after each finished row.
-        ts.Clear()
-        tsIndex = 0
+        ' Takes this finished row's thread out of ts. The threads of rows still converting stay.
+        SyncLock ts
+            ts.Remove(Thread.CurrentThread)
+            tsIndex -= 1
+        End SyncLock
 
     End Sub
 
@@ -627,12 +649,14 @@ Public Class FrmMain
                                     ' Continue For leaves the row showing its limit message and
                                     ' moves to the next file. No overall progress is reported for
                                     ' a refused row.
+                                    docServers(i).Dispose()
                                     Continue For
                                 ElseIf pagCount <> -1 Then
                                     If pagCount > maxPages Then
                                         rowSelected.Cells("Progress").Value = 0
                                         rowSelected.Cells("Status").Value = "Max pages " & maxPages & " in Free Version"
                                         rowSelected.Cells("Status").Style.SelectionForeColor = Color.Red
+                                        docServers(i).Dispose()
                                         Continue For
                                     End If
                                 Else
@@ -644,6 +668,7 @@ Public Class FrmMain
                                         rowSelected.Cells("Progress").Value = 0
                                         rowSelected.Cells("Status").Value = "Max pages " & maxPages & " see Settings"
                                         rowSelected.Cells("Status").Style.SelectionForeColor = Color.Red
+                                        docServers(i).Dispose()
                                         Continue For
                                     End If
                                 End If
@@ -651,6 +676,7 @@ Public Class FrmMain
                                 rowSelected.Cells("Progress").Value = 0
                                 rowSelected.Cells("Status").Value = "Failed"
                                 rowSelected.Cells("Status").Style.SelectionForeColor = Color.Red
+                                docServers(i).Dispose()
                                 Continue For
                             End Try
                         End If
@@ -702,8 +728,10 @@ Public Class FrmMain
 
                                 If System.IO.File.Exists(outputFile) Then
                                     Dim savePath As String = IIf(isSourceFolder, System.IO.Path.GetDirectoryName(rowSelected.Cells("FileAddress").Value), txtOutFolder.Text) & "\" & System.IO.Path.GetFileNameWithoutExtension(rowSelected.Cells("FileAddress").Value) & "_protected" & extnsion
-                                    System.IO.File.Copy(outputFile, savePath)
+                                    System.IO.File.Copy(outputFile, savePath, True)
                                 End If
+                                System.IO.File.Delete(origFile)
+                                System.IO.File.Delete(outputFile)
                             End If
                         Else
                             docServers(i).SaveDocument(String.Format("{0}\{1}", IIf(isSourceFolder, System.IO.Path.GetDirectoryName(rowSelected.Cells("FileAddress").Value), txtOutFolder.Text), System.IO.Path.GetFileNameWithoutExtension(rowSelected.Cells("FileAddress").Value)) & extnsion, docFormat)
@@ -714,12 +742,11 @@ Public Class FrmMain
                         ' folder is opened, and the overall progress bar keeps its last value.
                         rowSelected.Cells("Progress").Value = 0
                         rowSelected.Cells("Status").Value = "Stopped"
+                        docServers(i).Dispose()
                         Exit Sub
                     End Try
 
                     rowSelected.Cells("Progress").Value = CInt(Int(80 * Rnd() & 51))
-
-                    docServers(i).Dispose()
 
                     ' Path of the .pdf or .txt written above. The page-limit and image cases
                     ' reopen this file from disk.
@@ -747,8 +774,11 @@ Public Class FrmMain
                                             pdfView.Document.Dispose()
                                         End If
                                         System.IO.File.Delete(documentSaved)
+                                        docServers(i).Dispose()
                                         Continue For
                                     End If
+                                    pdfView.Document.Dispose()
+                                    pdfView.Dispose()
                                 End If
                             Catch ex As Exception
 
@@ -780,6 +810,8 @@ Public Class FrmMain
                                         pageImage.Save(imgLocation, ImageFormat.Png)
                                     End Using
                                 Next
+                                pdfView.Document.Dispose()
+                                pdfView.Dispose()
                             Catch ex As Exception
 
                             End Try
@@ -802,6 +834,8 @@ Public Class FrmMain
                                         pageImage.Save(imgLocation, ImageFormat.Jpeg)
                                     End Using
                                 Next
+                                pdfView.Document.Dispose()
+                                pdfView.Dispose()
                             Catch ex As Exception
 
                             End Try
@@ -819,11 +853,11 @@ Public Class FrmMain
                                 Using reader As StreamReader = New StreamReader(textPath)
                                     While reader.EndOfStream = False
                                         line = reader.ReadLine()
-                                        ' Lines are joined with no separator, so the last word of
-                                        ' one line and the first of the next become one word. For
-                                        ' example, "one two" followed by "three" gives "one
-                                        ' twothree", counted as 2.
-                                        docText += line
+                                        ' Lines are joined with a space, so the last word of one
+                                        ' line and the first of the next stay two words. For
+                                        ' example, "one two" followed by "three" gives "one two
+                                        ' three", counted as 3.
+                                        docText += If(docText = "", line, " " & line)
                                     End While
 
                                     Dim characterCount As Integer = docText.Split(Chr(46)).Length
@@ -839,6 +873,9 @@ Public Class FrmMain
 
                             End Try
                     End Select
+
+                    ' The text and word-count cases above still save through the server.
+                    docServers(i).Dispose()
 
                     rowSelected.Cells("Progress").Value = 100
                     rowSelected.Cells(6).Value = "a"
@@ -1266,21 +1303,29 @@ Public Class FrmMain
         ' property or a failed copy. Callers treat -1 as "unknown" and skip the page limit for
         ' that file.
         Dim pages As Integer = -1
+        Dim copyPath As String = ""
         Try
             ' GetTempFileName creates an empty .tmp file. The copy goes to a second name with
             ' "_WTP" in place of ".tmp", so File.Copy does not land on an existing file.
-            Dim copyPath As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), System.IO.Path.GetTempFileName().Replace(".tmp", "_WTP"))
+            copyPath = System.IO.Path.Combine(System.IO.Path.GetTempPath(), System.IO.Path.GetTempFileName().Replace(".tmp", "_WTP"))
             File.Copy(FileName, copyPath)
             If File.Exists(copyPath) Then
-                Dim wordDocument As DocumentFormat.OpenXml.Packaging.WordprocessingDocument = DocumentFormat.OpenXml.Packaging.WordprocessingDocument.Open(copyPath, False)
-                ' Reads the Pages value stored in the package's extended properties
-                ' (docProps/app.xml). It is the value saved with the file, not a count made from
-                ' the content.
-                pages = Convert.ToInt32(wordDocument.ExtendedFilePropertiesPart.Properties.Pages.InnerText)
-                Return pages
+                Using wordDocument As DocumentFormat.OpenXml.Packaging.WordprocessingDocument = DocumentFormat.OpenXml.Packaging.WordprocessingDocument.Open(copyPath, False)
+                    ' Reads the Pages value stored in the package's extended properties
+                    ' (docProps/app.xml). It is the value saved with the file, not a count made
+                    ' from the content.
+                    pages = Convert.ToInt32(wordDocument.ExtendedFilePropertiesPart.Properties.Pages.InnerText)
+                    Return pages
+                End Using
             End If
         Catch ex As Exception
 
+        Finally
+            ' Both temp files go: the copy and the empty .tmp file.
+            If copyPath <> "" Then
+                File.Delete(copyPath)
+                File.Delete(copyPath.Replace("_WTP", ".tmp"))
+            End If
         End Try
 
         Return pages
