@@ -187,12 +187,18 @@ Public Class FreeEditionTests
     <Fact>
     Public Sub RowButtonsStopTheirOwnRows()
         AddRows(Book("first.docx"), MakeDocx(Path.Combine(folder, "memo.docx"), {"Memo"}), Book("third.docx"))
+        ' Each row is started once the one before it is saving: under Mono, rows that change their
+        ' cells at the same moment can crash the grid's drawing (libgdiplus).
+        Dim start = Sub(row As Integer)
+                        ClickCell(row, 6)
+                        WaitFor(Function() Not {"Idle", "Converting..."}.Contains(CStr(Cell(main, row, "Status"))))
+                    End Sub
+        start(0)
+        start(1)
         ClickCell(0, 6)
-        ClickCell(1, 6)
-        WaitFor(Function() {0, 1}.All(Function(r) CStr(Cell(main, r, "Status")) = "Saving..."))
-        ClickCell(0, 6)
-        ClickCell(2, 6)
-        WaitFor(Function() CStr(Cell(main, 1, "Status")) = "Completed!" AndAlso CStr(Cell(main, 2, "Status")) = "Saving...")
+        Pump(300)
+        start(2)
+        WaitFor(Function() CStr(Cell(main, 1, "Status")) = "Completed!")
         ' The second row's thread ends after its status, once the window has reset the progress bar.
         Pump(1000)
         ClickCell(2, 6)

@@ -19,12 +19,19 @@ Public Class StartTests
         End Try
     End Sub
 
+    ''' <summary>What the program has written so far, read as StartProgram's readers append to it.</summary>
+    Private Shared Function Written(ByVal output As Text.StringBuilder) As String
+        SyncLock output
+            Return output.ToString()
+        End SyncLock
+    End Function
+
     ''' <summary>Runs the program until its output holds every one of the texts, then ends it.</summary>
     Private Shared Function RunUntil(ByVal dataHome As String, ByVal ParamArray texts As String()) As String
         Dim output As New Text.StringBuilder
         Using program As Process = StartProgram(dataHome, output)
             Try
-                WaitFor(Function() texts.All(Function(t) output.ToString().Contains(t)), 60)
+                WaitFor(Function() texts.All(Function(t) Written(output).Contains(t)), 60)
                 Pump(2000)
             Finally
                 If Not program.HasExited Then program.Kill()
@@ -116,7 +123,7 @@ Public Class StartTests
                 Dim state As String = Run("xprop", "-id " & MainWindow("Iconic") & " _NET_WM_STATE")
                 Assert.Contains("_NET_WM_STATE_HIDDEN", state)
                 Assert.Contains("_NET_WM_STATE_SKIP_TASKBAR", state)
-                WaitFor(Function() output.ToString().Contains("dt=Word%20to%20PDF%20Converter%2015.0"), 30)
+                WaitFor(Function() Written(output).Contains("dt=Word%20to%20PDF%20Converter%2015.0"), 30)
 
                 TrayMenu(0)
                 MainWindow("Normal")

@@ -405,7 +405,8 @@ Public Class FrmMain
         wordCount = New StringBuilder
         wordCountTotal = 0
         ' The queued rows are converted on this thread, so th holds it at each row's place for
-        ' killProcess. A row's Stop aborts it there, and queueWork goes on with the rows still Idle.
+        ' killProcess. A row's Stop aborts it there; aborted outside queueWork's own Catch, the run
+        ' goes on with the rows still Idle.
         th.AddRange(Enumerable.Repeat(Thread.CurrentThread, selectedfiles.Count))
         Do
             Try
@@ -737,6 +738,12 @@ Public Class FrmMain
                             docServers(i).SaveDocument(String.Format("{0}\{1}", IIf(isSourceFolder, System.IO.Path.GetDirectoryName(rowSelected.Cells("FileAddress").Value), txtOutFolder.Text), System.IO.Path.GetFileNameWithoutExtension(rowSelected.Cells("FileAddress").Value)) & extnsion, docFormat)
                         End If
 
+                    Catch ex As ThreadAbortException
+                        ' The row's Stop (killProcess) aborted this thread: that row stops, and the
+                        ' queue goes on with the next.
+                        Thread.ResetAbort()
+                        docServers(i).Dispose()
+                        Continue For
                     Catch
                         ' A load or save error ends the whole queue. Later rows stay "Idle", no
                         ' folder is opened, and the overall progress bar keeps its last value.
