@@ -150,12 +150,6 @@ Public Class FreeEditionTests
         Return MakeDocx(Path.Combine(folder, name), text.ToArray(), pages)
     End Function
 
-    Private Sub AddRows(ParamArray sources As String())
-        For Each source In sources
-            Grid(main).Rows.Add(New Object() {True, Path.GetFileName(source), 0, "1 KB", "Idle", source, "4", False})
-        Next
-    End Sub
-
     ' J11: a row's own button converts that row alone, on its own thread.
     <Fact>
     Public Sub RowButtonConvertsItsRow()
@@ -186,7 +180,7 @@ Public Class FreeEditionTests
     ' J11: "<" stops its own row while other rows convert, also after another row has finished.
     <Fact>
     Public Sub RowButtonsStopTheirOwnRows()
-        AddRows(Book("first.docx"), MakeDocx(Path.Combine(folder, "memo.docx"), {"Memo"}), Book("third.docx"))
+        AddRows(main, Book("first.docx"), MakeDocx(Path.Combine(folder, "memo.docx"), {"Memo"}), Book("third.docx"))
         ' Each row is started once the one before it is saving: under Mono, rows that change their
         ' cells at the same moment can crash the grid's drawing (libgdiplus).
         Dim start = Sub(row As Integer)
@@ -210,7 +204,7 @@ Public Class FreeEditionTests
     ' J6, J11: "<" on the row that Convert Selected's run converts stops that row; the run goes on.
     <Fact>
     Public Sub RowButtonStopsTheQueuedRunsRow()
-        AddRows(Book("book.docx", 5), MakeDocx(Path.Combine(folder, "memo.docx"), {"Memo"}, 5))
+        AddRows(main, Book("book.docx", 5), MakeDocx(Path.Combine(folder, "memo.docx"), {"Memo"}, 5))
         Click(main, "Button3_Click")
         WaitFor(Function() CStr(Cell(main, 0, "Status")) = "Saving...")
         ClickCell(0, 6)

@@ -73,7 +73,7 @@ Public Class LicensedOutputTests
         Start(4)
         AddFiles(main, dialogs, Document("one.docx", "alpha beta gamma"))
         Dim second As String = Document("two.docx", "one two", "three")
-        Grid(main).Rows.Add(New Object() {True, "two.docx", 0, "1 KB", "Idle", second, "4", False})
+        AddRows(main, second)
         ConvertSelected(main)
 
         Dim stats As Form = Nothing
@@ -113,9 +113,7 @@ Public Class LicensedOutputTests
         End Using
         Assert.True(File.Exists(Path.Combine(folder, "secret.pdf")))
 
-        For Each source In {Path.Combine(folder, "secret.docx"), Document("other.docx", "Other")}
-            Grid(main).Rows.Add(New Object() {True, Path.GetFileName(source), 0, "1 KB", "Idle", source, "4", False})
-        Next
+        AddRows(main, Path.Combine(folder, "secret.docx"), Document("other.docx", "Other"))
         ConvertSelected(main)
         Assert.Equal({"Completed!", "Completed!"}, {Cell(main, 1, "Status"), Cell(main, 2, "Status")})
     End Sub

@@ -101,6 +101,15 @@ Public Module Ui
         Return Grid(main).Rows(row).Cells(column).Value
     End Function
 
+    ''' <summary>
+    ''' Marked, idle rows for the documents, as Add Files makes them, past the free edition's one.
+    ''' </summary>
+    Public Sub AddRows(ByVal main As FrmMain, ParamArray sources As String())
+        For Each source In sources
+            Grid(main).Rows.Add(New Object() {True, Path.GetFileName(source), 0, "1 KB", "Idle", source, "4", False})
+        Next
+    End Sub
+
     ''' <summary>Add Files, choosing the paths in its file dialog.</summary>
     Public Sub AddFiles(ByVal main As FrmMain, ByVal dialogs As Dialogs, ParamArray paths As String())
         dialogs.Files = paths
