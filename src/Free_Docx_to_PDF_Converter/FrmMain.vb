@@ -288,7 +288,7 @@ Public Class FrmMain
                 Dim docLength As Long
                 Dim fPath As String
                 For i As Integer = 0 To docxFiles.Count - 1
-                    fPath = docxFiles(i).ToString
+                    fPath = docxFiles(i)
                     ' Math.Round here, so 1,500 bytes shows 1 KB and 500 bytes shows 0 KB.
                     docLength = Math.Round(New System.IO.FileInfo(fPath).Length / 1024)
                     If dgvContent.RowCount >= 1 And license.Status <> LicenseStatus.Licensed And license.Status <> LicenseStatus.Activated Then
@@ -566,7 +566,6 @@ Public Class FrmMain
                 docServers(i).SaveDocument(String.Format("{0}\{1}", IIf(isSourceFolder, System.IO.Path.GetDirectoryName(rowSelected.Cells("FileAddress").Value), txtOutFolder.Text), System.IO.Path.GetFileNameWithoutExtension(rowSelected.Cells("FileAddress").Value)) & extnsion, docFormat)
 
             End If
-            Dim filePath As String = IIf(isSourceFolder, System.IO.Path.GetDirectoryName(rowSelected.Cells("FileAddress").Value), txtOutFolder.Text) & "\" & System.IO.Path.GetFileNameWithoutExtension(rowSelected.Cells("FileAddress").Value) & extnsion
         Catch
             rowSelected.Cells("Progress").Value = 0
             rowSelected.Cells("Status").Value = "Stopped"
@@ -867,7 +866,6 @@ Public Class FrmMain
                                         docText += If(docText = "", line, " " & line)
                                     End While
 
-                                    Dim characterCount As Integer = docText.Split(Chr(46)).Length
                                     ' The count is the number of pieces between single spaces. "a
                                     ' b" with two spaces counts 3, and an empty text counts 1.
                                     Dim wordsCount As Integer = docText.Split(Chr(32)).Length
@@ -1005,7 +1003,6 @@ Public Class FrmMain
         Next
 
         Dim time As DateTime = My.Settings.lastUpdateDate
-        Dim pageFunc As New Page
         Dim temp As Integer = (DateTime.Now() - time).Days
         Console.WriteLine(temp)
 
@@ -1017,8 +1014,6 @@ Public Class FrmMain
             updater.Start()
             Track.Action("Update Check")
         End If
-        Dim tracker = New Page
-        tracker.hostname = "https://www.calrino.com"
 
         If Not isActivated Or isFreeTrial = False Then
             Track.Action("Word to PDF Converter 15.0")
@@ -1038,7 +1033,7 @@ Public Class FrmMain
             End SyncLock
 
             Dim pathToExe As String = Path.Combine(Application.StartupPath, "updater.exe")
-            Dim proc As Process = Process.Start(pathToExe, """/silentall"" ""-nofreqcheck"" ""-nogui""")
+            Process.Start(pathToExe, """/silentall"" ""-nofreqcheck"" ""-nogui""")
 
         Catch ex As Exception
             Console.WriteLine(ex.ToString())
