@@ -52,8 +52,8 @@ Public NotInheritable Class Track
             ' Lower-cased with spaces turned to hyphens, so "Main Form" becomes "main-form".
             request.Parameters.Add(New GoogleMeasurementProtocol.Parameters.ContentInformation.DocumentPath(page.ToLower.Replace(" ", "-")))
             request.Parameters.Add(New GoogleMeasurementProtocol.Parameters.ContentInformation.DocumentTitle(page))
-            Dim camp = New ClientId(clientGuid)
-            request.Get(camp)
+            Dim client = New ClientId(clientGuid)
+            request.Get(client)
         Catch ex As Exception
             Console.WriteLine(ex)
         End Try

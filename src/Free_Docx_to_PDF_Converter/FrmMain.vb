@@ -1003,12 +1003,12 @@ Public Class FrmMain
         Next
 
         Dim time As DateTime = My.Settings.lastUpdateDate
-        Dim temp As Integer = (DateTime.Now() - time).Days
-        Console.WriteLine(temp)
+        Dim daysSinceUpdate As Integer = (DateTime.Now() - time).Days
+        Console.WriteLine(daysSinceUpdate)
 
         ' An update check runs when more than 2 whole days have passed, for example 3.
         ' TimeSpan.Days truncates, so 2 days 23 hours does not qualify.
-        If temp > 2 Then
+        If daysSinceUpdate > 2 Then
             updater = New Thread(AddressOf chekupdate)
             updater.IsBackground = True
             updater.Start()
@@ -1527,8 +1527,8 @@ Public Class FrmMain
     End Sub
 
     Private Sub Label11_Click(sender As Object, e As EventArgs) Handles Label11.Click
-        Dim backup = New frmSettings
-        backup.Show()
+        Dim settingsWindow = New frmSettings
+        settingsWindow.Show()
     End Sub
 
     Private Sub FrmMain_Shown(sender As Object, e As EventArgs) Handles Me.Shown
@@ -1563,8 +1563,8 @@ Public Class FrmMain
     End Sub
 
     Private Sub SettingsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SettingsToolStripMenuItem.Click
-        Dim backup = New frmSettings
-        backup.Show()
+        Dim settingsWindow = New frmSettings
+        settingsWindow.Show()
     End Sub
 End Class
 End Namespace
