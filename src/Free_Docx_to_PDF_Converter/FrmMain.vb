@@ -316,7 +316,7 @@ Public Class FrmMain
             If Not txtOutFolder.Text = "" Then
                 isSourceFolder = False
             Else
-                MsgBox("Please choose an output folder.", 0 + 48, "No Output Folder Selected")
+                MsgBox("Please choose an output folder.", MsgBoxStyle.Exclamation, "No Output Folder Selected")
                 Return False
             End If
         End If
@@ -962,7 +962,7 @@ Public Class FrmMain
             End If
         End If
 
-        If My.Settings.clientGuid.ToString = "00000000-0000-0000-0000-000000000000" Then
+        If My.Settings.clientGuid = Guid.Empty Then
             My.Settings.clientGuid = Guid.NewGuid()
             My.Settings.Save()
         End If
