@@ -9,7 +9,7 @@ Imports PdfiumViewer
 Imports System.Net.Mail
 Imports Activatar
 Imports GoogleMeasurementProtocol
-imports System.Threading
+Imports System.Threading
 Imports lum_sdk
 
 Namespace Free_Docx_to_PDF_Converter
@@ -1091,7 +1091,7 @@ Public Class FrmMain
                 With dgvContent.Rows(j)
                     ' Removes marked rows that are finished, idle, stopped or refused by a limit
                     ' ("Max ..."). Rows still converting or marked "Failed" stay.
-                    If .Cells(0).FormattedValue And (IIf(.Cells("Status").FormattedValue = "Completed!", True, False) Or IIf(.Cells("Status").FormattedValue = "Idle", True, False) Or IIf(.Cells("Status").FormattedValue = "Stopped", True, False) Or IIf(.Cells("Status").FormattedValue.ToString.Contains("Max "), True, False)) Then
+                    If .Cells(0).FormattedValue And (.Cells("Status").FormattedValue = "Completed!" Or .Cells("Status").FormattedValue = "Idle" Or .Cells("Status").FormattedValue = "Stopped" Or .Cells("Status").FormattedValue.ToString.Contains("Max ")) Then
                         dgvContent.Rows.RemoveAt(j)
                     End If
                 End With
