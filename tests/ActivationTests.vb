@@ -2,7 +2,7 @@ Imports System.IO
 Imports Free_Docx_to_PDF_Converter.Free_Docx_to_PDF_Converter
 Imports lum_sdk.BrightDataWrapper
 
-''' <summary>J13, J14 and J21: options, the activation dialog and the Bright Data offer.</summary>
+''' <summary>Options, the activation dialog and the Bright Data offer.</summary>
 Public Class ActivationTests
     Implements IDisposable
 
@@ -19,7 +19,7 @@ Public Class ActivationTests
         Return Ctl(Of Control)(form, name).Text
     End Function
 
-    ' J13: Protect PDF, the Allow options and "Open folder after completion", saved with Save, are
+    ' Protect PDF, the Allow options and "Open folder after completion", saved with Save, are
     ' back at the next start.
     <Fact>
     Public Sub OptionsAreBackAfterARestart()
@@ -40,7 +40,7 @@ Public Class ActivationTests
         Settings().Save()
     End Sub
 
-    ' J14: the status link opens the dialog: no licence and the free limits; closing it reloads the
+    ' The status link opens the dialog: no licence and the free limits; closing it reloads the
     ' main window's licence status.
     <Fact>
     Public Sub StatusLinkOpensTheActivationDialog()
@@ -55,7 +55,7 @@ Public Class ActivationTests
         Assert.Equal("Not Activated - Click to Activate now", Ctl(Of LinkLabel)(main, "btnActivationStatus").Text)
     End Sub
 
-    ' J14: a locked option and its Save open the dialog, and the option stays unchecked.
+    ' A locked option and its Save open the dialog, and the option stays unchecked.
     <Fact>
     Public Sub LockedOptionsOpenTheActivationDialog()
         Dim locked As CheckBox = Ctl(Of CheckBox)(main, "CheckBox3")
@@ -67,7 +67,7 @@ Public Class ActivationTests
         Assert.False(locked.Checked)
     End Sub
 
-    ' J14: Activate with a 35-character key asks for a connection while offline.
+    ' Activate with a 35-character key asks for a connection while offline.
     <Fact>
     Public Sub ActivateOfflineAsksForAConnection()
         Dim shown As String() = Nothing
@@ -81,7 +81,7 @@ Public Class ActivationTests
         Assert.Equal({"Please connect to internet.", "Please connect to internet."}, shown)
     End Sub
 
-    ' J14: Buy Now opens the shop page in iexplore.exe; affiliate.txt beside the .exe is read and
+    ' Buy Now opens the shop page in iexplore.exe; affiliate.txt beside the .exe is read and
     ' cut to 10 characters.
     <Fact>
     Public Sub BuyNowAndAffiliate()
@@ -104,7 +104,7 @@ Public Class ActivationTests
         Assert.EndsWith("iexplore.exe https://shop.example/#pricing", File.ReadAllText(calls).Trim())
     End Sub
 
-    ' J21: the offer is set up at Shown; once accepted, a file over 2 MB is no longer refused for its
+    ' The offer is set up at Shown; once accepted, a file over 2 MB is no longer refused for its
     ' size and the dialog's limits read Unlimited.
     <Fact>
     Public Sub AcceptedOfferLiftsTheSizeLimit()

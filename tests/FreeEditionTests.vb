@@ -3,7 +3,7 @@ Imports Docnet.Core
 Imports Docnet.Core.Models
 Imports Free_Docx_to_PDF_Converter.Free_Docx_to_PDF_Converter
 
-''' <summary>J2–J6, J11, J12: the free edition, from the program's start.</summary>
+''' <summary>The free edition, from the program's start.</summary>
 Public Class FreeEditionTests
     Implements IDisposable
 
@@ -30,7 +30,7 @@ Public Class FreeEditionTests
         End Using
     End Function
 
-    ' J2: files from the dialog become rows, the size in KB rounded up; a second file is refused.
+    ' Files from the dialog become rows, the size in KB rounded up; a second file is refused.
     <Fact>
     Public Sub AddFilesTakesOneFileWithoutLicence()
         Dim first As String = Sized("first.docx", 1100)
@@ -41,7 +41,7 @@ Public Class FreeEditionTests
         Assert.Contains("Please upgrade to convert more than one file at once.", dialogs.Seen)
     End Sub
 
-    ' J3: each .docx directly in the folder becomes a row, the size rounded to the nearest KB;
+    ' Each .docx directly in the folder becomes a row, the size rounded to the nearest KB;
     ' .doc files are left out and a second .docx is refused.
     <Fact>
     Public Sub AddFolderTakesDocxFilesOnlyAndOneWithoutLicence()
@@ -57,7 +57,7 @@ Public Class FreeEditionTests
         Assert.Contains("Please upgrade to convert more than one file at once.", dialogs.Seen)
     End Sub
 
-    ' J4: Customize without a folder converts nothing; Browse..., drawn right of the folder box and
+    ' Customize without a folder converts nothing; Browse..., drawn right of the folder box and
     ' clear of both protection panels, chooses the folder written to.
     <Fact>
     Public Sub OutputFolderIsChosenWithBrowse()
@@ -82,7 +82,7 @@ Public Class FreeEditionTests
         Assert.False(File.Exists(Path.Combine(folder, "report.pdf")))
     End Sub
 
-    ' J5: without a licence only PDF can be chosen.
+    ' Without a licence only PDF can be chosen.
     <Fact>
     Public Sub OtherFormatsNeedAnUpgrade()
         Dim formats As ComboBox = Ctl(Of ComboBox)(main, "cbFormats")
@@ -91,7 +91,7 @@ Public Class FreeEditionTests
         Assert.Equal(0, formats.SelectedIndex)
     End Sub
 
-    ' J6: Convert Selected writes NAME.pdf with the document's text in the source folder, after the
+    ' Convert Selected writes NAME.pdf with the document's text in the source folder, after the
     ' activation dialog, and opens the folder.
     <Fact>
     Public Sub ConvertSelectedWritesThePdf()
@@ -150,7 +150,7 @@ Public Class FreeEditionTests
         Return MakeDocx(Path.Combine(folder, name), text.ToArray(), pages)
     End Function
 
-    ' J11: a row's own button converts that row alone, on its own thread.
+    ' A row's own button converts that row alone, on its own thread.
     <Fact>
     Public Sub RowButtonConvertsItsRow()
         AddFiles(main, dialogs, MakeDocx(Path.Combine(folder, "memo.docx"), {"Memo"}))
@@ -161,7 +161,7 @@ Public Class FreeEditionTests
         Assert.True(File.Exists(Path.Combine(folder, "memo.pdf")))
     End Sub
 
-    ' J11: "<" stops the row's conversion; a click in another column toggles the mark.
+    ' "<" stops the row's conversion; a click in another column toggles the mark.
     <Fact>
     Public Sub RowButtonStopsItsConversionAndOtherCellsToggleTheMark()
         AddFiles(main, dialogs, Book("book.docx"))
@@ -177,7 +177,7 @@ Public Class FreeEditionTests
         Assert.True(CBool(Cell(main, 0, "Check")))
     End Sub
 
-    ' J11: "<" stops its own row while other rows convert, also after another row has finished.
+    ' "<" stops its own row while other rows convert, also after another row has finished.
     <Fact>
     Public Sub RowButtonsStopTheirOwnRows()
         AddRows(main, Book("first.docx"), MakeDocx(Path.Combine(folder, "memo.docx"), {"Memo"}), Book("third.docx"))
@@ -201,7 +201,7 @@ Public Class FreeEditionTests
         Assert.Equal({"Stopped", "Completed!", "Stopped"}, {0, 1, 2}.Select(Function(r) Cell(main, r, "Status")))
     End Sub
 
-    ' J6, J11: "<" on the row that Convert Selected's run converts stops that row; the run goes on.
+    ' "<" on the row that Convert Selected's run converts stops that row; the run goes on.
     <Fact>
     Public Sub RowButtonStopsTheQueuedRunsRow()
         AddRows(main, Book("book.docx", 5), MakeDocx(Path.Combine(folder, "memo.docx"), {"Memo"}, 5))
@@ -214,7 +214,7 @@ Public Class FreeEditionTests
         Assert.Equal({"Stopped", "4", "Completed!"}, {Cell(main, 0, "Status"), Cell(main, 0, "Cancel"), Cell(main, 1, "Status")})
     End Sub
 
-    ' J12: Remove Completed takes every finished row; Remove Selected takes the marked rows that
+    ' Remove Completed takes every finished row; Remove Selected takes the marked rows that
     ' are finished, idle, stopped or refused by a limit.
     <Fact>
     Public Sub RemoveButtonsTakeTheirRows()

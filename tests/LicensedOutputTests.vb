@@ -4,7 +4,7 @@ Imports Docnet.Core.Models
 Imports Free_Docx_to_PDF_Converter.Free_Docx_to_PDF_Converter
 
 ''' <summary>
-''' J7–J10, tried behind the licence check: the format is chosen before the Shown handler sets
+''' Licensed outputs behind the licence check: the format is chosen before the Shown handler sets
 ''' apploaded, and the Protect PDF option and passwords are set in the window; the activation
 ''' dialog that Convert Selected opens is closed as a user closes it.
 ''' </summary>
@@ -28,7 +28,7 @@ Public Class LicensedOutputTests
         Return MakeDocx(Path.Combine(folder, name), paragraphs)
     End Function
 
-    ' J7: page images in a folder NAME beside NAME.pdf, one per page at the page's size.
+    ' Page images in a folder NAME beside NAME.pdf, one per page at the page's size.
     <Theory>
     <InlineData(1, "png")>
     <InlineData(2, "jpg")>
@@ -55,7 +55,7 @@ Public Class LicensedOutputTests
         End Using
     End Sub
 
-    ' J8: text: NAME.txt holds the document's text.
+    ' Text: NAME.txt holds the document's text.
     <Fact>
     Public Sub TextFile()
         Start(3)
@@ -66,7 +66,7 @@ Public Class LicensedOutputTests
         Assert.Equal("Completed!", Cell(main, 0, "Status"))
     End Sub
 
-    ' J9: word count: NAME.txt per document and frmStats listing each count and the total, counted
+    ' Word count: NAME.txt per document and frmStats listing each count and the total, counted
     ' as queueWork counts (lines joined with a space, split on single spaces).
     <Fact>
     Public Sub WordCount()
@@ -99,7 +99,7 @@ Public Class LicensedOutputTests
         ConvertSelected(main)
     End Sub
 
-    ' J10: owner and user passwords give NAME_protected.pdf, made by pdftk, which asks for the user
+    ' Owner and user passwords give NAME_protected.pdf, made by pdftk, which asks for the user
     ' password; a double quote in a password reaches pdftk intact. Protecting it again into the same
     ' folder replaces it, and the queue goes on.
     <Fact>
@@ -118,7 +118,7 @@ Public Class LicensedOutputTests
         Assert.Equal({"Completed!", "Completed!"}, {Cell(main, 1, "Status"), Cell(main, 2, "Status")})
     End Sub
 
-    ' J10: the password rules stop Convert Selected with a message and convert nothing.
+    ' The password rules stop Convert Selected with a message and convert nothing.
     <Theory>
     <InlineData("", "", "Owner or User password are required to apply settings.")>
     <InlineData("same", "same", "Owner or User password cannot be same.")>

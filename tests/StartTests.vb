@@ -2,9 +2,9 @@ Imports System.IO
 Imports System.Text.RegularExpressions
 Imports Free_Docx_to_PDF_Converter.Free_Docx_to_PDF_Converter
 
-''' <summary>J1, J17's start-up update check, tray Show and Exit, J19's /startup and close, J20.</summary>
+''' <summary>The start, its update check and page views, /startup, the tray's Show and Exit, and the close button.</summary>
 Public Class StartTests
-    ' J1: the program's start makes FrmMain; with no licence the status link asks for activation.
+    ' The program's start makes FrmMain; with no licence the status link asks for activation.
     <Fact>
     Public Sub StartShowsTheMainWindowNotActivated()
         Dim main As FrmMain = StartMain()
@@ -41,7 +41,7 @@ Public Class StartTests
         Return output.ToString()
     End Function
 
-    ' J1, J17, J20: the first start stores a client GUID, checks for updates (updater.exe with its
+    ' The first start stores a client GUID, checks for updates (updater.exe with its
     ' three arguments) and sends each page view once, with that GUID; a start soon after checks
     ' nothing.
     <Fact>
@@ -113,7 +113,7 @@ Public Class StartTests
         Return Run("xdotool", "search --onlyvisible --maxdepth 1 --classname """"").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
     End Function
 
-    ' J1, J17, J19, J20: /startup starts the window minimized and out of the taskbar, and the start
+    ' /startup starts the window minimized and out of the taskbar, and the start
     ' completes; the tray's Show brings it back, normal, in the taskbar, its controls made once.
     <Fact>
     Public Sub StartupArgumentStartsMinimizedAndTrayShowRestores()
@@ -153,7 +153,7 @@ Public Class StartTests
         End Using
     End Sub
 
-    ' J19: the close button ends the program while its tray icon is shown.
+    ' The close button ends the program while its tray icon is shown.
     <Fact>
     Public Sub CloseButtonEndsTheProgram()
         ' The button's place in the designer (1021, 12; 23 by 21) in a 1060 wide window, scaled.
@@ -163,7 +163,7 @@ Public Class StartTests
                    End Sub)
     End Sub
 
-    ' J17: the tray's Exit ends the program.
+    ' The tray's Exit ends the program.
     <Fact>
     Public Sub TrayExitEndsTheProgram()
         EndsAtOnce(Sub(window) TrayMenu(3))

@@ -2,7 +2,7 @@ Imports System.IO
 Imports Microsoft.Win32
 Imports Free_Docx_to_PDF_Converter.Free_Docx_to_PDF_Converter
 
-''' <summary>J15–J19: Help, Settings, the tray menu, Our Website and the window itself.</summary>
+''' <summary>Help, Settings, the tray menu, Our Website and the window itself.</summary>
 Public Class WindowTests
     Implements IDisposable
 
@@ -14,7 +14,7 @@ Public Class WindowTests
         main.Dispose()
     End Sub
 
-    ' J15: the Help button shows how to use the program.
+    ' The Help button shows how to use the program.
     <Fact>
     Public Sub HelpTellsHowToUseTheProgram()
         Click(main, "btnHelp_Click")
@@ -24,7 +24,7 @@ Public Class WindowTests
         Next
     End Sub
 
-    ' J16: the Settings label and the tray's Settings open frmSettings; saving "Start with Windows"
+    ' The Settings label and the tray's Settings open frmSettings; saving "Start with Windows"
     ' sets or removes the Run entry with /startup.
     <Fact>
     Public Sub SettingsWindowSetsTheRunEntry()
@@ -41,7 +41,7 @@ Public Class WindowTests
         Next
     End Sub
 
-    ' J17: the tray's Show brings the window back; Check for updates saves the date of the check.
+    ' The tray's Show brings the window back; Check for updates saves the date of the check.
     <Fact>
     Public Sub TrayMenuShowsAndChecksForUpdates()
         Pump(500)
@@ -59,7 +59,7 @@ Public Class WindowTests
         Assert.InRange(CDate(Settings()("lastUpdateDate")), Date.Now.AddMinutes(-1), Date.Now)
     End Sub
 
-    ' J18: Our Website opens the program's web site.
+    ' Our Website opens the program's web site.
     <Fact>
     Public Sub OurWebsiteOpensTheSite()
         Dim calls As String = RecordCalls("https:/word-to-pdf.calrino.com")
@@ -67,7 +67,7 @@ Public Class WindowTests
         WaitFor(Function() File.Exists(calls), 10)
     End Sub
 
-    ' J19: the title strip drags the window; Minimize minimizes it and keeps its taskbar entry.
+    ' The title strip drags the window; Minimize minimizes it and keeps its taskbar entry.
     <Fact>
     Public Sub TitleStripDragsAndMinimizeMinimizes()
         Dim panel As Panel = Ctl(Of Panel)(main, "Panel1")
